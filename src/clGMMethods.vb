@@ -4,7 +4,7 @@ Imports System.Xml
 Imports System.Runtime.InteropServices
 Module clGMMethods
 
-    Public Declare Function FindWindowA Lib "User32" (ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
+    Public Declare Function FindWindowA Lib "User32" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpClassName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpWindowName As String) As IntPtr
 
     Public Function IsGMRunning() As Boolean
         Dim gmHwnd As System.IntPtr
