@@ -73,8 +73,8 @@ Public Class Form2
         txtSAadd2.Text = clGMMethods.GetMacro("&CONTACT2->usadd2")
         txtSAadd3.Text = clGMMethods.GetMacro("&CONTACT2->usadd3")
         txtSAsuburb.Text = clGMMethods.GetMacro("&CONTACT2->uscity")
-        txtSAstate.Text = clGMMethods.GetMacro("&STATE")
-        txtSApostcode.Text = clGMMethods.GetMacro("&CONTACT2->usstate")
+        txtSAstate.Text = clGMMethods.GetMacro("&CONTACT2->usstate")
+        txtSApostcode.Text = clGMMethods.GetMacro("&CONTACT2->uszip")
         txtSACountry.Text = clGMMethods.GetMacro("&COUNTRY")
 
 
@@ -111,8 +111,8 @@ Public Class Form2
             txtSAadd2.Text = clGMMethods.GetMacro("&CONTACT2->usadd2")
             txtSAadd3.Text = clGMMethods.GetMacro("&CONTACT2->usadd3")
             txtSAsuburb.Text = clGMMethods.GetMacro("&CONTACT2->uscity")
-            txtSAstate.Text = clGMMethods.GetMacro("&STATE")
-            txtSApostcode.Text = clGMMethods.GetMacro("&CONTACT2->usstate")
+            txtSAstate.Text = clGMMethods.GetMacro("&CONTACT2->usstate")
+            txtSApostcode.Text = clGMMethods.GetMacro("&CONTACT2->uszip")
             txtSACountry.Text = clGMMethods.GetMacro("&COUNTRY")
 
         Else
@@ -267,8 +267,8 @@ Public Class Form2
         txtSAadd2.Text = clGMMethods.GetMacro("&CONTACT2->usadd2")
         txtSAadd3.Text = clGMMethods.GetMacro("&CONTACT2->usadd3")
         txtSAsuburb.Text = clGMMethods.GetMacro("&CONTACT2->uscity")
-        txtSAstate.Text = clGMMethods.GetMacro("&STATE")
-        txtSApostcode.Text = clGMMethods.GetMacro("&CONTACT2->usstate")
+        txtSAstate.Text = clGMMethods.GetMacro("&CONTACT2->usstate")
+        txtSApostcode.Text = clGMMethods.GetMacro("&CONTACT2->uszip")
         txtSACountry.Text = clGMMethods.GetMacro("&COUNTRY")
 
     End Sub

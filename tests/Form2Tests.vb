@@ -40,7 +40,7 @@ Public Class Form2Tests
     Private Sub WriteContact(ByVal company As String)
         File.WriteAllLines(ContactFile, {"COMPANY=" & company, "CONTACT=Jane Citizen", "ADDRESS1=po box 1", "ADDRESS2=level 2",
             "ADDRESS3=acme house", "CITY=north sydney", "STATE=nsw", "ZIP=2060", "COUNTRY=australia", "CONTACT2->usadd1=12 miller st",
-            "contact2->USADD2=unit 7", "CONTACT2->usadd3=rear", "CONTACT2->uscity=sydney", "CONTACT2->usstate=2000"})
+            "contact2->USADD2=unit 7", "CONTACT2->usadd3=rear", "CONTACT2->uscity=sydney", "CONTACT2->usstate=vic", "CONTACT2->uszip=2000"})
     End Sub
 
     ''' <summary>
@@ -100,7 +100,7 @@ Public Class Form2Tests
         Assert.Equal(0, Form.labelwritercmb.SelectedIndex)
         Assert.Equal("Goldmine: ON", Form.ttslGM.Text)
         Assert.Equal({"Acme", "Jane Citizen", "po box 1", "level 2", "acme house", "north sydney", "nsw", "2060", "australia",
-            "12 miller st", "unit 7", "rear", "sydney", "nsw", "2000", "australia"}, Boxes().Select(Function(box) box.Text).ToArray())
+            "12 miller st", "unit 7", "rear", "sydney", "vic", "2000", "australia"}, Boxes().Select(Function(box) box.Text).ToArray())
     End Sub
 
     <Fact>
@@ -108,10 +108,10 @@ Public Class Form2Tests
         StartForm2()
         WriteContact("Beta")
         Form.btnRefresh.PerformClick()
-        Assert.Equal("Beta", Form.txtCompany.Text)
+        Assert.Equal({"Beta", "vic", "2000"}, {Form.txtCompany.Text, Form.txtSAstate.Text, Form.txtSApostcode.Text})
         WriteContact("Gamma")
         Form.RefreshGoldmineDataToolStripMenuItem.PerformClick()
-        Assert.Equal("Gamma", Form.txtCompany.Text)
+        Assert.Equal({"Gamma", "vic", "2000"}, {Form.txtCompany.Text, Form.txtSAstate.Text, Form.txtSApostcode.Text})
 
         GoldMineWindow.Kill()
         GoldMineWindow.WaitForExit()
@@ -136,7 +136,7 @@ Public Class Form2Tests
         StartForm2()
         Form.btnUcase.PerformClick()
         Assert.Equal({"Acme", "Jane Citizen", "PO BOX 1", "LEVEL 2", "ACME HOUSE", "NORTH SYDNEY", "NSW", "2060", "AUSTRALIA",
-            "12 MILLER ST", "UNIT 7", "REAR", "SYDNEY", "NSW", "2000", "AUSTRALIA"}, Boxes().Select(Function(box) box.Text).ToArray())
+            "12 MILLER ST", "UNIT 7", "REAR", "SYDNEY", "VIC", "2000", "AUSTRALIA"}, Boxes().Select(Function(box) box.Text).ToArray())
     End Sub
 
     <Fact>
@@ -155,7 +155,7 @@ Public Class Form2Tests
         Form.TabControl1.SelectedIndex = 1
         Form.btnSAPrint.PerformClick()
         Assert.Equal("Acme" & vbLf & "ATTN: Jane Citizen" & vbLf & "12 miller st" & vbLf & "unit 7" & vbLf & "rear" & vbLf &
-            "sydney  nsw  2000" & vbLf & "australia" & vbLf & vbLf, Printed("First"))
+            "sydney  vic  2000" & vbLf & "australia" & vbLf & vbLf, Printed("First"))
     End Sub
 
     <Fact>
