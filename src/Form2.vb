@@ -132,7 +132,6 @@ Public Class Form2
     ''' </summary>
     Private Sub btnSAPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSAPrint.Click
         Dim RetVal As Boolean
-        Dim Printer As Object
         ' Val reads only a leading number, so "", "abc" and "0" all reset the box to 1, while "3x"
         ' counts as 3.
         If Val(txtSAQty.Text) < 1 Then
@@ -140,7 +139,6 @@ Public Class Form2
         End If
 
         'load a new label
-        Printer = "\ZENMEZO-ADDRESS1"
         ' The template path is fixed. If Open returns False, nothing is printed.
         RetVal = DymoAddIn.Open("c:\program files\Dymo Label\ZENMEZO-ADDRESS1.LWL")
 
@@ -194,14 +192,12 @@ Public Class Form2
     ''' </summary>
     Private Sub btnMAPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMAPrint.Click
         Dim RetVal As Boolean
-        Dim Printer As Object
         If Val(txtMAQty.Text) < 1 Then
             txtMAQty.Text = "1"
         End If
 
 
         'load a new label
-        Printer = "\ZENMEZO-ADDRESS1"
         RetVal = DymoAddIn.Open("c:\program files\Dymo Label\ZENMEZO-ADDRESS1.LWL")
 
         If RetVal = False Then
