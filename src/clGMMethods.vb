@@ -14,12 +14,9 @@ Module clGMMethods
     End Function
 
     Public Function ErrorLogCodeHere(ByVal e As System.Runtime.InteropServices.COMException) As Boolean
-        Dim strError As String
-
         Try
-            strError = e.ToString
             ' Logging failures are swallowed, and True is returned either way.
-            System.Diagnostics.EventLog.WriteEntry("My App", strError, EventLogEntryType.Error)
+            System.Diagnostics.EventLog.WriteEntry("My App", e.ToString, EventLogEntryType.Error)
         Catch
 
         End Try
@@ -28,11 +25,8 @@ Module clGMMethods
     End Function
 
     Public Function ErrorLogCodeHere(ByVal e As System.Exception) As Boolean
-
-        Dim strError As String
         Try
-            strError = e.ToString
-            System.Diagnostics.EventLog.WriteEntry("My App", strError, EventLogEntryType.Error)
+            System.Diagnostics.EventLog.WriteEntry("My App", e.ToString, EventLogEntryType.Error)
         Catch
 
         End Try
